@@ -1,0 +1,4 @@
+Module srt
+
+Public SRTtitle() As String
+End Module
