@@ -43,9 +43,10 @@ Partial Public Class VIKImain
 #Region "public access database"
 
 
-    Private Sub VIKImain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub VIKImain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
 
 
+        MyConn = New OleDb.OleDbConnection(ConnStr)
         Try
 
             NotifyIcon1.Visible = False
@@ -107,7 +108,7 @@ Partial Public Class VIKImain
             'load background images
             Me.BackgroundImageLayout = ImageLayout.Stretch
 
-            Me.BackgroundImage = System.Drawing.Image.FromFile(My.Application.Info.DirectoryPath & "\background\back2.png")
+            Me.BackgroundImage = System.Drawing.Image.FromFile(System.IO.Path.Combine(My.Application.Info.DirectoryPath, "background", "back2.png"))
 
             Dim mycomm As New OleDbCommand("select * from ad where type='ade'", Me.MyConn)
 
@@ -310,7 +311,7 @@ Partial Public Class VIKImain
         Label1.Text = ""
     End Sub
 
-    Private Sub VIKImain_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub VIKImain_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
         nettest.ReleaseCapture()
         ' ReleaseCapture must come first. The WM_SYSCOMMAND move request (&HF012) then lets the
         ' user drag the form by any point of its surface.

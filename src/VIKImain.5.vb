@@ -4,15 +4,11 @@ Partial Public Class VIKImain
     Inherits System.Windows.Forms.Form
 
     Public IDD As Integer
-    Public times As Integer
-
     Private Sub Button19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button19.Click
         Me.Hide()
         Me.NotifyIcon1.Visible = True
         NotifyIcon1.Text = "lorvorio"
     End Sub
-
-    Public audio As String
 
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
         Me.AdBrowser5.Visible = False
@@ -248,9 +244,5 @@ Partial Public Class VIKImain
         End Try
     End Sub
 
-    Dim MyDataSet As DataSet
-
-    Private recordcount As Integer
-    Private recordno As Integer
     Private userinfor As nettest.information
 End Class

@@ -49,6 +49,7 @@ Partial Public Class VIKImain
     Dim start As Integer
     Dim endtime As Integer
     Dim moviecont As Integer
+    Dim n As Integer
     Dim weburl As String
     Dim newsid As Integer = 0
 
