@@ -137,7 +137,7 @@ Partial Public Class VIKImain
         Web2.Navigate("http://www.voicetutor.example")
     End Sub
 
-    Private Sub RC_Hypothesis(ByVal StreamNumber As Integer, ByVal StreamPosition As Object, ByVal Result As SpeechLib.ISpeechRecoResult)
+    Private Sub RC_Hypothesis(ByVal StreamNumber As Integer, ByVal StreamPosition As Object, ByVal Result As SpeechLib.ISpeechRecoResult) Handles RC.Hypothesis
         Try
 
             ' The form's TabIndex selects the exercise mode. Modes 1, 2, 4 and 5 compare against
@@ -227,7 +227,7 @@ Partial Public Class VIKImain
     End Sub
 #End Region
 
-    Private Sub RC_Recognition(ByVal StreamNumber As Integer, ByVal StreamPosition As Object, ByVal RecognitionType As SpeechLib.SpeechRecognitionType, ByVal Result As SpeechLib.ISpeechRecoResult)
+    Private Sub RC_Recognition(ByVal StreamNumber As Integer, ByVal StreamPosition As Object, ByVal RecognitionType As SpeechLib.SpeechRecognitionType, ByVal Result As SpeechLib.ISpeechRecoResult) Handles RC.Recognition
         'listen speech
         Label1.Text = LCase(Trim(Result.PhraseInfo.GetText))
         '對話訓練中聽到後轉向下一道題
@@ -305,7 +305,7 @@ Partial Public Class VIKImain
 
     End Sub
 
-    Private Sub RC_SoundStart(ByVal StreamNumber As Integer, ByVal StreamPosition As Object)
+    Private Sub RC_SoundStart(ByVal StreamNumber As Integer, ByVal StreamPosition As Object) Handles RC.SoundStart
         ' This clears the label at the start of each utterance, so hypotheses from the previous
         ' one do not linger.
         Label1.Text = ""

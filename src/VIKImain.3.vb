@@ -497,12 +497,12 @@ Partial Public Class VIKImain
             MsgBox(ex.Message)
         End Try
     End Sub
-    Private Sub Voice_EndStream(ByVal StreamNumber As Integer, ByVal StreamPosition As Object)
+    Private Sub Voice_EndStream(ByVal StreamNumber As Integer, ByVal StreamPosition As Object) Handles Voice.EndStream
         ' Recognition is switched back on once speech output ends.
         RC.State = SpeechLib.SpeechRecoContextState.SRCS_Enabled '朗读完时sre激活
     End Sub
 
-    Private Sub Voice_StartStream(ByVal StreamNumber As Integer, ByVal StreamPosition As Object)
+    Private Sub Voice_StartStream(ByVal StreamNumber As Integer, ByVal StreamPosition As Object) Handles Voice.StartStream
         ' Recognition is switched off while the voice speaks, so the engine does not take the
         ' program's own speech as user input.
         RC.State = SpeechLib.SpeechRecoContextState.SRCS_Disabled '开始朗读时sre暂时禁止

@@ -135,8 +135,9 @@ Partial Public Class VIKImain
     End Sub
 
     Private Sub Buttnext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Buttnext.Click
-        ' Stepping past the count is refused with a spoken message instead of moving on.
-        If recordno >= recordcount Then
+        ' Stepping past the last row (recordcount - 1) is refused with a spoken message instead of
+        ' moving on.
+        If recordno >= recordcount - 1 Then
             Voice.Speak("At the end of course", SpeechVoiceSpeakFlags.SVSFlagsAsync)
         Else
             ' The index moves before the row is read, so the fields show the row at the new
@@ -459,8 +460,9 @@ Partial Public Class VIKImain
     End Sub
     'click buwordnext
     Private Sub Buwordnext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Buwordnext.Click
-        ' Same bounds rule as the course buttons, using the shared recordno and recordcount.
-        If recordno >= recordcount Then
+        ' Same bounds rule as the course buttons (the last row is recordcount - 1), using the
+        ' shared recordno and recordcount.
+        If recordno >= recordcount - 1 Then
             Voice.Speak("At the end of course", SpeechVoiceSpeakFlags.SVSFlagsAsync)
             Exit Sub
         End If

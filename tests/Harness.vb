@@ -48,6 +48,23 @@ Public Class Harness
         End Get
     End Property
 
+    ' Logs in on the settings tab's login panel.
+    Public Shared Sub Login(ByVal name As String, ByVal password As String)
+        Main.TabControl1.SelectedIndex = 6
+        Main.UsernameTextBox.Text = name
+        Main.PasswordTextBox.Text = password
+        Raise(Main.OK, "OnClick", EventArgs.Empty)
+    End Sub
+
+    ' Chooses the speech engine again, which makes a new recognition context with no grammar.
+    Public Shared Sub NewContext()
+        Raise(Main.SREngines, "OnSelectedIndexChanged", EventArgs.Empty)
+    End Sub
+
+    Public Shared Function Times(ByVal table As String, ByVal id As Integer) As Integer
+        Return CInt(Sql("select times from " & table & " where id=?", id))
+    End Function
+
     ' Lets the form handle what is waiting (speech events, timers, message boxes).
     Public Shared Sub Pump(Optional ByVal milliseconds As Integer = 300)
         Dim until As Date = Date.Now.AddMilliseconds(milliseconds)

@@ -1,6 +1,7 @@
 Imports lorvorio.Tests.Harness
 
 ' Start, connect and the main form's Load (jobs 1, 2 and 5).
+<TestFixture, Order(1)>
 Public Class StartTests
     <Test, Order(2)>
     Public Sub StartListsServersAndConnects()

@@ -19,3 +19,7 @@ INSERT INTO teachspeechs (id, title, english, gramer, adtext, url, audio, times)
 INSERT INTO readings (id, title, content, times) VALUES
  (1, 'My Day', 'I get up at seven.', 0),
  (2, 'The Sea', 'The sea is blue.', 4);
+-- Users tom and ann, password secret (stored as its MD5).
+INSERT INTO usertable (id, cardID, cardpass, gread, logntimes, experience, qqno) VALUES
+ (1, 'tom', '5ebe2294ecd0e0f08eab7690d2a6ee69', 1, 1, 10, '1'),
+ (2, 'ann', '5ebe2294ecd0e0f08eab7690d2a6ee69', 1, 1, 2000, '2');
