@@ -89,7 +89,7 @@ Module SrtParser
             Application.DoEvents()
 
         Loop
-        SRTtitle(i) = stagimsg(1) & " [StartTime] " & stagimsg(2) & " [EndTime] " & SRTtitle(i) & srt
+        SRTtitle(i) = stagimsg(1) & "^" & stagimsg(2) & "^" & srt
         SRTtitle(i) = Trim(Left(SRTtitle(i), Len(SRTtitle(i)) - 6))
 
         FileClose(resultas)

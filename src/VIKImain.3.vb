@@ -389,7 +389,7 @@ Partial Public Class VIKImain
         subDir = dirInfo.GetFiles("*.rmvb")
 
         For i = 0 To UBound(subDir)
-            Listmove.Items.Add(subDir(i))
+            Listmove.Items.Add(subDir(i).Name)
         Next
 
     End Sub
@@ -479,8 +479,8 @@ Partial Public Class VIKImain
 
     Private Sub Bmovpre_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Bmovpre.Click
         Try
-            ' The lower bound is 0, so the lowest entry read is SRTtitle(0).
-            If n <= 0 Then
+            ' The lower bound is 1, the first sentence, so the lowest entry read is SRTtitle(1).
+            If n <= 1 Then
                 Voice.Speak("再前面就没有了", SpeechVoiceSpeakFlags.SVSFlagsAsync)
             Else
                 n = n - 1
