@@ -122,7 +122,7 @@ Public NotInheritable Class SplashScreen1
 
             Else
                 Application.Exit()
-                Call Shell("update.exe", AppWinStyle.NormalFocus, False)
+                Call Shell(My.Application.Info.DirectoryPath & "\update.exe", AppWinStyle.NormalFocus, False)
             End If
 
         Catch ex As Exception

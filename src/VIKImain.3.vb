@@ -316,7 +316,7 @@ Partial Public Class VIKImain
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Dim cn As OleDbConnection
         cn = New OleDbConnection(ConnStr)
-        ConnStr = "Provider=SQLOLEDB.1;Password=<password>;User ID=<user>;Initial Catalog=sqlspeechasr;Data Source=203.0.113.10;timeout=15"
+        ConnStr = "Provider=SQLOLEDB.1;Password=<password>;User ID=<user>;Initial Catalog=sqlspeechasr;Data Source=" & nettest.serverid & ";timeout=15"
         Dim S As String = Trim(Textopin.Text)
 
         ' Empty feedback is rejected before any connection is attempted.

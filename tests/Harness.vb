@@ -124,6 +124,34 @@ Public Class Harness
         Click(list)
     End Sub
 
+    <Runtime.InteropServices.DllImport("libc")>
+    Private Shared Function dup(ByVal fd As Integer) As Integer
+    End Function
+
+    <Runtime.InteropServices.DllImport("libc")>
+    Private Shared Function dup2(ByVal oldfd As Integer, ByVal newfd As Integer) As Integer
+    End Function
+
+    ' What the programs started by action write to standard output (file descriptor 1, which they
+    ' inherit), once it holds expected or ten seconds have passed.
+    Public Shared Function ChildOutput(ByVal action As Action, ByVal expected As String) As String
+        Dim file As String = IO.Path.GetTempFileName()
+        Using fs As New IO.FileStream(file, IO.FileMode.Create)
+            Dim saved As Integer = dup(1)
+            dup2(CInt(fs.SafeFileHandle.DangerousGetHandle()), 1)
+            Try
+                action()
+            Finally
+                dup2(saved, 1)
+            End Try
+        End Using
+        Dim until As Date = Date.Now.AddSeconds(10)
+        Do While Not IO.File.ReadAllText(file).Contains(expected) AndAlso Date.Now < until
+            Pump(100)
+        Loop
+        Return IO.File.ReadAllText(file)
+    End Function
+
     Private Shared Sub CloseMessageBoxes(ByVal sender As Object, ByVal e As EventArgs)
         For Each f As Form In New List(Of Form)(Application.OpenForms.Cast(Of Form)())
             If f.GetType().Name = "MessageBoxForm" Then

@@ -1,6 +1,7 @@
 Imports lorvorio.Tests.Harness
 
 ' Short readings and movie English (jobs 8 and 9).
+<TestFixture, Order(4)>
 Public Class ReadingAndMovieTests
     <Test>
     Public Sub ReadingsListShowCountAndTrainTheChosenArticle()

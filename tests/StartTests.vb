@@ -16,8 +16,11 @@ Public Class StartTests
     ' Before the splash form has connected: a refused server (one that answers a ping).
     <Test, Order(1)>
     Public Sub RefusedServerShowsFailureAndButtonsComeBack()
+        Splash.Button1.PerformClick()
+        Assert.That(Splash.serverip.Visible, [Is].True)
         Splash.serverip.Items.Add("127.0.0.2")
         Splash.serverip.SelectedItem = "127.0.0.2"
+        Assert.That(lorvorio.nettest.ConnStr, Does.Contain("Data Source=127.0.0.2;"))
         Splash.Button2.PerformClick()
         Pump()
         Assert.That(Splash.Version.Text, [Is].EqualTo("服务器连接失败"))
