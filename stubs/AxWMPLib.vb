@@ -56,12 +56,6 @@ Namespace Global.WMPLib
             End Set
         End Property
 
-        Public ReadOnly Property playing() As Boolean
-            Get
-                Return _clock.IsRunning
-            End Get
-        End Property
-
         Public Sub play()
             _clock.Start()
         End Sub

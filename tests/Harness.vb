@@ -65,6 +65,13 @@ Public Class Harness
         Return CInt(Sql("select times from " & table & " where id=?", id))
     End Function
 
+    ' Whether the player's position moves on.
+    Public Shared Function Playing(ByVal player As AxWMPLib.AxWindowsMediaPlayer) As Boolean
+        Dim position As Double = player.Ctlcontrols.currentPosition
+        Pump(50)
+        Return player.Ctlcontrols.currentPosition > position
+    End Function
+
     ' Lets the form handle what is waiting (speech events, timers, message boxes).
     Public Shared Sub Pump(Optional ByVal milliseconds As Integer = 300)
         Dim until As Date = Date.Now.AddMilliseconds(milliseconds)

@@ -110,7 +110,7 @@ Public Class LessonTests
         Assert.That(f.Labspeech.Text & f.Labspeechinese.Text & f.Link4.Text, [Is].EqualTo("good morning早上好ad s1"))
         Assert.That(f.wmp.URL, [Is].EqualTo("morning.mp3"))
         f.Button25.PerformClick()
-        Assert.That(f.wmp.Ctlcontrols.playing, [Is].True)
+        Assert.That(Playing(f.wmp), [Is].True)
         ClickLink(f.Link4)
         Assert.That(Times("teachspeechs", 1), [Is].EqualTo(1))
         f.speechnext.PerformClick()
