@@ -18,7 +18,7 @@ Public NotInheritable Class SplashScreen1
             serverip.Items.Add(aline)
         End While
         FileClose(1)
-        serverip.SelectedIndex = 0
+        If serverip.Items.Count > 0 Then serverip.SelectedIndex = 0
 
         ' Set up the dialog text at runtime according to the application's assembly information and version number.
         If My.Application.Info.Title <> "" Then
@@ -48,23 +48,21 @@ Public NotInheritable Class SplashScreen1
         Button2.Enabled = False
         serverip.Enabled = False
         Version.Text = "服务器连接中..."
-        If nettest.nettests() Then
-            If nettest.ShowOleDbException() Then
-                Version.Text = "服务器连接成功"
-                Me.Visible = False
-                Try
-                    VIKImain.Show()
-                Catch ex As Exception
-                    MsgBox("服务器连接失败")
-                End Try
-            Else
-                Version.Text = "服务器连接失败"
-                Button1.Visible = True
-                Button2.Visible = True
-                Button1.Enabled = True
-                Button2.Enabled = True
-                serverip.Enabled = True
-            End If
+        If nettest.nettests() AndAlso nettest.ShowOleDbException() Then
+            Version.Text = "服务器连接成功"
+            Me.Visible = False
+            Try
+                VIKImain.Show()
+            Catch ex As Exception
+                MsgBox("服务器连接失败")
+            End Try
+        Else
+            Version.Text = "服务器连接失败"
+            Button1.Visible = True
+            Button2.Visible = True
+            Button1.Enabled = True
+            Button2.Enabled = True
+            serverip.Enabled = True
         End If
 
     End Sub
@@ -93,6 +91,7 @@ Public NotInheritable Class SplashScreen1
 
     Private Sub down_DownloadFileCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs) Handles down.DownloadFileCompleted
         Try
+            If e.Error IsNot Nothing Then Throw e.Error
             Dim aline As String
             Using sw As New System.IO.StreamReader("update.txt")
                 Do

@@ -48,7 +48,6 @@ Module SrtParser
                 If IsNumeric(readline) = False Then
                     If Len(readline) <> 0 Then
                         srt = srt & readline & "-CRLF-"
-                        VIKImain.Listgrous.Items.Add(Replace(srt, "-CRLF-", ""))
                     End If
                 Else
 
@@ -57,7 +56,8 @@ Module SrtParser
                         srt = Space(10)
                     End If
                     SRTtitle(i) = stagimsg(1) & "^" & stagimsg(2) & "^" & srt
-                    SRTtitle(i) = Trim(Left(SRTtitle(i), Len(SRTtitle(i)) - 6))
+                    SRTtitle(i) = Replace(Trim(Left(SRTtitle(i), Len(SRTtitle(i)) - 6)), "-CRLF-", " ")
+                    VIKImain.Listgrous.Items.Add(Split(SRTtitle(i), "^")(2))
 
                     srt = ""
                     i = i + 1
@@ -90,7 +90,8 @@ Module SrtParser
 
         Loop
         SRTtitle(i) = stagimsg(1) & "^" & stagimsg(2) & "^" & srt
-        SRTtitle(i) = Trim(Left(SRTtitle(i), Len(SRTtitle(i)) - 6))
+        SRTtitle(i) = Replace(Trim(Left(SRTtitle(i), Len(SRTtitle(i)) - 6)), "-CRLF-", " ")
+        VIKImain.Listgrous.Items.Add(Split(SRTtitle(i), "^")(2))
 
         FileClose(resultas)
         Return SRTFileAnalysis

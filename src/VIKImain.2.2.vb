@@ -357,6 +357,7 @@ Partial Public Class VIKImain
             Dim MyCmd As New OleDbCommand("update commcourse set times=" & times + 1 & "where ID=" & DialogId & "", MyConn)
             MyConn.Open()
             MyCmd.ExecuteNonQuery()
+            times = times + 1
             MyConn.Close()
             System.Diagnostics.Process.Start(e.Link.LinkData.ToString)
         Catch ex As Exception
@@ -367,11 +368,11 @@ Partial Public Class VIKImain
 
     Private Sub Link7_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
         Try
-            ' DialogId and times are set only by the sentence and word navigation handlers, so
-            ' this update uses whichever row those handlers last displayed.
-            Dim MyCmd As New OleDbCommand("update conversations set times=" & times + 1 & "where ID=" & DialogId & "", MyConn)
+            ' IDD and times are set by queryconversations from the conversation row last answered.
+            Dim MyCmd As New OleDbCommand("update conversations set times=" & times + 1 & "where ID=" & IDD & "", MyConn)
             MyConn.Open()
             MyCmd.ExecuteNonQuery()
+            times = times + 1
             MyConn.Close()
             System.Diagnostics.Process.Start(e.Link.LinkData.ToString)
         Catch ex As Exception
@@ -548,6 +549,7 @@ Partial Public Class VIKImain
             MyCmd = New OleDbCommand("update enwords set times=" & times + 1 & "where ID=" & DialogId & "", MyConn)
             MyConn.Open()
             MyCmd.ExecuteNonQuery()
+            times = times + 1
             MyConn.Close()
             System.Diagnostics.Process.Start(e.Link.LinkData.ToString)
         Catch ex As Exception

@@ -128,6 +128,7 @@ Partial Public Class VIKImain
             Dim mycmd As New OleDbCommand("update teachspeechs set times=" & (Me.times + 1) & "where ID=" & Me.DialogId & "", MyConn)
             MyConn.Open()
             mycmd.ExecuteNonQuery()
+            Me.times = Me.times + 1
             MyConn.Close()
             System.Diagnostics.Process.Start(e.Link.LinkData.ToString)
         Catch ex As Exception
@@ -152,6 +153,10 @@ Partial Public Class VIKImain
                     MyConn.Close()
 
                     Exit Sub
+                Else
+                    MsgBox("此用户名已存在")
+                    myrder.Close()
+                    MyConn.Close()
                 End If
 
             Else
@@ -174,7 +179,7 @@ Partial Public Class VIKImain
         Dim Id As Integer = 0
         Try
             MyConn.Open()
-            Dim mycmd1 As New OleDbCommand("select count(*) from usertable", MyConn)
+            Dim mycmd1 As New OleDbCommand("select coalesce(max(id), 0) from usertable", MyConn)
             Id = Int(mycmd1.ExecuteScalar) + 1
 
             Dim mycmd As New OleDbCommand("insert into usertable(id,cardID,cardpass,gread,logntimes,experience,qqno) values(" & Id & ",?,?,1,1,1, ?)", MyConn)
@@ -214,30 +219,29 @@ Partial Public Class VIKImain
 
             Dim myrder As OleDbDataReader = mycmd.ExecuteReader
 
-            If myrder.Read Then
-                If CardID = myrder("cardID") And Cardpass = myrder("cardpass") Then
-                    userinfor.mcardID = myrder("cardID")
-                    userinfor.mexperience = myrder("experience")
-                    userinfor.logntimes = myrder("logntimes")
-                    Me.Labuserexp.Text = userinfor.mcardID
-                    Me.Labexpre.Text = userinfor.mexperience
-                    myrder.Close()
+            If myrder.Read AndAlso CardID = myrder("cardID") AndAlso Cardpass = myrder("cardpass") Then
+                userinfor.mcardID = myrder("cardID")
+                userinfor.mexperience = myrder("experience")
+                userinfor.logntimes = myrder("logntimes")
+                Me.Labuserexp.Text = userinfor.mcardID
+                Me.Labexpre.Text = userinfor.mexperience
+                myrder.Close()
 
 
-                    Dim mycmd1 As New OleDbCommand("update usertable set logntimes=" & (userinfor.logntimes + 1) & _
-                                                   "where cardID=?", MyConn)
-                    mycmd1.Parameters.AddWithValue("cardID", userinfor.mcardID)
-                    mycmd1.ExecuteNonQuery()
-                    MyConn.Close()
-                    Me.Panel1.Visible = False
+                Dim mycmd1 As New OleDbCommand("update usertable set logntimes=" & (userinfor.logntimes + 1) & _
+                                               "where cardID=?", MyConn)
+                mycmd1.Parameters.AddWithValue("cardID", userinfor.mcardID)
+                mycmd1.ExecuteNonQuery()
+                MyConn.Close()
+                Me.Panel1.Visible = False
 
-                End If
             Else
 
                 myrder.Close()
                 MyConn.Close()
                 Me.Panel1.Visible = True
                 MsgBox("请检查用户名或密码，区分大小写")
+                Exit Sub
 
             End If
 

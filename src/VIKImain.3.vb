@@ -88,19 +88,19 @@ Partial Public Class VIKImain
                     MsgBox("文章长度不能超过500字,文章添加不成功,请检查")
                 End If
             Else
+                Dim ConnMovie As OleDbConnection
+                ConnMovie = New OleDbConnection(ConnStr)
                 Try
                     Dim st, sc As String
                     Dim I As Integer
                     st = Trim(Texttitle.Text)
                     sc = Trim(Richtrain.Text)
                     I = 0
-                    Dim ConnMovie As OleDbConnection
-                    ConnMovie = New OleDbConnection(ConnStr)
-                    Dim CmTest As OleDbCommand = New OleDbCommand("select count(*) from readings", ConnMovie)
+                    Dim CmTest As OleDbCommand = New OleDbCommand("select coalesce(max(id), 0) from readings", ConnMovie)
                     ConnMovie.Open()
 
-                    ' The new id is the row count plus one, so with 12 rows the article gets id
-                    ' 13.
+                    ' The new id is the highest id plus one, so with ids up to 13 the article gets
+                    ' id 14, even after a deleted row.
                     I = Int(CmTest.ExecuteScalar()) + 1
                     Dim cmdMovie As OleDbCommand = New OleDbCommand("insert into readings(id,title,content,times) values(?,?,?,1)", ConnMovie)
                     cmdMovie.Parameters.AddWithValue("?", I)
@@ -111,7 +111,7 @@ Partial Public Class VIKImain
                     MsgBox("文章添加成功,下次启动时可用")
 
                 Catch excpt As Exception
-                    MyConn.Close()
+                    ConnMovie.Close()
                     MsgBox(excpt.Message)
 
                 End Try
@@ -145,7 +145,7 @@ Partial Public Class VIKImain
                 Lwords.Text = ""
                 Buwordpre.Enabled = False
                 Buwordnext.Enabled = False
-                AdBrowser2.IsWebBrowserContextMenuEnabled = False
+                AdBrowser1.IsWebBrowserContextMenuEnabled = False
             Case "综合课程"
                 AdBrowser2.Navigate(adlist.Items(1))
                 TabIndex = 2
@@ -315,8 +315,7 @@ Partial Public Class VIKImain
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Dim cn As OleDbConnection
-        cn = New OleDbConnection(ConnStr)
-        ConnStr = "Provider=SQLOLEDB.1;Password=<password>;User ID=<user>;Initial Catalog=sqlspeechasr;Data Source=" & nettest.serverid & ";timeout=15"
+        cn = New OleDbConnection("Provider=SQLOLEDB.1;Password=<password>;User ID=<user>;Initial Catalog=sqlspeechasr;Data Source=" & nettest.serverid & ";timeout=15")
         Dim S As String = Trim(Textopin.Text)
 
         ' Empty feedback is rejected before any connection is attempted.
@@ -388,6 +387,7 @@ Partial Public Class VIKImain
         ' Only .rmvb files are listed. With no matches, UBound is -1 and the loop does not run.
         subDir = dirInfo.GetFiles("*.rmvb")
 
+        Listmove.Items.Clear()
         For i = 0 To UBound(subDir)
             Listmove.Items.Add(subDir(i).Name)
         Next
@@ -399,8 +399,8 @@ Partial Public Class VIKImain
         ' The path must end with a separator, because the file name is appended to it directly.
         src = path + Listmove.SelectedItem.ToString
         Dim Srtsrc As String
-        ' Every occurrence of "rmvb" in the path is replaced, so "film.rmvb" becomes "film.srt".
-        Srtsrc = Replace(src, "rmvb", "srt")
+        ' Only the file's extension is replaced, so "film.rmvb" becomes "film.srt".
+        Srtsrc = System.IO.Path.ChangeExtension(src, "srt")
 
         TabIndex = 4
         AdBrowser4.Visible = False
@@ -538,7 +538,7 @@ Partial Public Class VIKImain
         Dim iByte As Byte() = System.Text.Encoding.Default.GetBytes(code)
         codelen = iByte.Length - 1
         For i = i To codelen
-            hexcode = Hex(iByte(i))
+            hexcode = iByte(i).ToString("X2")
             GBKEncode = GBKEncode + "%" + hexcode
         Next
         Return GBKEncode

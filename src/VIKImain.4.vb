@@ -365,12 +365,13 @@ Partial Public Class VIKImain
     Private Sub comsoursli_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles comsoursli.LinkClicked
         Try
             Dim comupdatecou As New OleDbCommand("update commcourse set times=? where ID=?", MyConn)
-            ' The stored count is the value read when the row was shown plus one; times is not
-            ' changed in memory, so two clicks on the same row write the same number.
+            ' The stored count is the value read when the row was shown plus one; times follows it
+            ' in memory, so each click on the same row adds one more.
             comupdatecou.Parameters.AddWithValue("?", times + 1)
             comupdatecou.Parameters.AddWithValue("?", IDD)
             MyConn.Open()
             comupdatecou.ExecuteNonQuery()
+            times = times + 1
             MyConn.Close()
             ' The count is written before the browser is started, so a failed launch still records
             ' the click.
@@ -390,6 +391,7 @@ Partial Public Class VIKImain
             comupdatecou.Parameters.AddWithValue("?", IDD)
             MyConn.Open()
             comupdatecou.ExecuteNonQuery()
+            times = times + 1
             MyConn.Close()
             Process.Start(e.Link.LinkData.ToString)
 
@@ -547,6 +549,7 @@ Partial Public Class VIKImain
             comupdatecou.Parameters.AddWithValue("?", IDD)
             MyConn.Open()
             comupdatecou.ExecuteNonQuery()
+            times = times + 1
             MyConn.Close()
             Process.Start(e.Link.LinkData.ToString)
 

@@ -129,6 +129,7 @@ Partial Public Class VIKImain
             Dim sqlcmtxt01 As New OleDb.OleDbCommand("update teachspeechs set times=" & times + 1 & "where ID=" & IDD & "", MyConn)
             MyConn.Open()
             sqlcmtxt01.ExecuteNonQuery()
+            times = times + 1
             MyConn.Close()
             System.Diagnostics.Process.Start(e.Link.LinkData.ToString)
         Catch ex As Exception
@@ -152,6 +153,10 @@ Partial Public Class VIKImain
                     Reader4.Close()
                     MyConn.Close()
                     Exit Sub
+                Else
+                    MsgBox("此用户名已存在")
+                    Reader4.Close()
+                    MyConn.Close()
                 End If
             Else
                 Reader4.Close()
@@ -175,7 +180,7 @@ Partial Public Class VIKImain
         Syuserid = 0
         Try
             MyConn.Open()
-            Dim sqlcmusercount As New OleDb.OleDbCommand("select count(*) from usertable", MyConn)
+            Dim sqlcmusercount As New OleDb.OleDbCommand("select coalesce(max(id), 0) from usertable", MyConn)
             Syuserid = Int(sqlcmusercount.ExecuteScalar) + 1
             Dim sqlcmuser As New OleDb.OleDbCommand("insert into usertable(id,cardID,cardpass,gread,logntimes,experience,qqno) values(" & Syuserid & ",'" & Sycard & "','" & Sycardpass & "',1,1,1, '" & Sya & "')", MyConn)
             sqlcmuser.ExecuteNonQuery()
@@ -207,27 +212,26 @@ Partial Public Class VIKImain
             MyConn.Open()
             sqlcm = New OleDb.OleDbCommand("select  * from usertable where cardID='" & Sycard & "'", MyConn)
             Mreader = sqlcm.ExecuteReader
-            If Mreader.Read Then
-                If Sycard = Mreader("cardID") And Sycardpass = Mreader("cardpass") Then
+            If Mreader.Read AndAlso Sycard = Mreader("cardID") AndAlso Sycardpass = Mreader("cardpass") Then
 
-                    userinfor.mcardID = Mreader("cardID")
-                    userinfor.mexperience = Mreader("experience")
-                    userinfor.logntimes = Mreader("logntimes")
-                    Labuserexp.Text = userinfor.mcardID
-                    Labexpre.Text = userinfor.mexperience
+                userinfor.mcardID = Mreader("cardID")
+                userinfor.mexperience = Mreader("experience")
+                userinfor.logntimes = Mreader("logntimes")
+                Labuserexp.Text = userinfor.mcardID
+                Labexpre.Text = userinfor.mexperience
 
-                    Mreader.Close()
-                    Dim sqlcmtesxp As New OleDb.OleDbCommand("update usertable set logntimes=" & (userinfor.logntimes + 1) & "where cardID='" & userinfor.mcardID & "'", MyConn)
-                    sqlcmtesxp.ExecuteNonQuery()
-                    MyConn.Close()
-                    Panel1.Visible = False
+                Mreader.Close()
+                Dim sqlcmtesxp As New OleDb.OleDbCommand("update usertable set logntimes=" & (userinfor.logntimes + 1) & "where cardID='" & userinfor.mcardID & "'", MyConn)
+                sqlcmtesxp.ExecuteNonQuery()
+                MyConn.Close()
+                Panel1.Visible = False
 
-                End If
             Else
                 Mreader.Close()
                 MyConn.Close()
                 Panel1.Visible = True
                 MsgBox("请检查用户名或密码，区分大小写")
+                Exit Sub
             End If
 
             MyConn.Close()

@@ -14,7 +14,7 @@ Public Class ReadingAndMovieTests
         Assert.That(TakeMessages(), [Is].EqualTo("有数据"))
         f.Listbox3.SelectedItem = "The Sea"
         Assert.That(f.Richtrain.Text, [Is].EqualTo("The sea is blue."))
-        Assert.That(Times("readings", 2), [Is].EqualTo(5))
+        Assert.That(Times("readings", 3), [Is].EqualTo(5))
         Spoken()
         f.Button11.PerformClick()
         Assert.That(Spoken(), [Is].EqualTo("DisplayUI 朗读文章训练 UserTraining the sea is blue." & Environment.NewLine))
@@ -36,13 +36,14 @@ Public Class ReadingAndMovieTests
             f.Button15.PerformClick()
             Assert.That(TakeMessages(), [Is].EqualTo(refusal.Key))
         Next
-        Dim count As Integer = CInt(Sql("select count(*) from readings"))
+        ' Row 2 has been deleted (lessons.sql), so the new id comes after the highest one.
+        Dim last As Integer = CInt(Sql("select max(id) from readings"))
         f.Button15.PerformClick()
         f.Richtrain.Text = "A new text."
         f.Texttitle.Text = "New One"
         f.Button15.PerformClick()
         Assert.That(TakeMessages(), [Is].EqualTo("文章添加成功,下次启动时可用"))
-        Assert.That(Sql("select title from readings where id=?", count + 1), [Is].EqualTo("New One"))
+        Assert.That(Sql("select title from readings where id=?", last + 1), [Is].EqualTo("New One"))
         ' The editor is closed and no article is shown.
         Spoken()
         f.Button11.PerformClick()
@@ -54,7 +55,7 @@ Public Class ReadingAndMovieTests
         Dim movies As String = IO.Path.Combine(TestContext.CurrentContext.TestDirectory, "movies")
         IO.File.WriteAllText(IO.Path.Combine(movies, "film.rmvb"), "")
         IO.File.WriteAllText(IO.Path.Combine(movies, "film.srt"), String.Join(vbCrLf,
-            "1", "00:00:00,000 --> 00:00:00,300", "Hello there", "",
+            "1", "00:00:00,000 --> 00:00:00,300", "Hello", "there", "",
             "2", "00:00:00,500 --> 00:00:01,000", "How are you", "",
             "3", "00:00:01,000 --> 00:00:01,500", "Good bye", ""))
         Dim f As lorvorio.VIKImain = Main
@@ -67,6 +68,8 @@ Public Class ReadingAndMovieTests
         Pump()
         Assert.That(Spoken(), [Is].EqualTo("this movie has 3setencese" & Environment.NewLine))
         Assert.That(f.wmp.URL, [Does].EndWith("film.rmvb"))
+        ' A subtitle of two lines is one sentence, its lines joined by a space.
+        Assert.That(f.Listgrous.Items, Has.Member("Hello there").And.No.Member("Hello"))
         f.Bmovnext.PerformClick()
         Assert.That(f.answers.Text, [Is].EqualTo("Hello there"))
         Assert.That(Playing(f.wmp), [Is].True)
@@ -102,6 +105,8 @@ Public Class ReadingAndMovieTests
         Dim f As lorvorio.VIKImain = Main
         f.TabControl1.SelectedIndex = 0
         f.TabControl1.SelectedIndex = 3
+        ' Each visit lists the movies anew.
+        Assert.That(f.Listmove.Items, [Is].EquivalentTo({"film.rmvb", "bare.rmvb"}))
         f.wmp.URL = ""
         Spoken()
         f.Listmove.SelectedItem = "bare.rmvb"

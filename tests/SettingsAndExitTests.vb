@@ -38,19 +38,22 @@ Public Class SettingsAndExitTests
         f.Textopin.Text = ""
         f.Button2.PerformClick()
         Assert.That(TakeMessages(), [Is].EqualTo("输入用户意见,让我们开发更实用的系统"))
+        Dim connStr As String = lorvorio.nettest.ConnStr
         ' The server is down.
-        lorvorio.nettest.ConnStr = lorvorio.nettest.ConnStr.Replace("127.0.0.1", "127.0.0.2")
+        lorvorio.nettest.serverid = "127.0.0.2"
         f.Textopin.Text = "more lessons"
         f.Button2.PerformClick()
         Assert.That(TakeMessages(), [Is].EqualTo("服务器连接超时"))
         Assert.That(f.Textopin.Visible, [Is].True)
         Assert.That(Sql("select count(*) from users"), [Is].EqualTo(0))
+        lorvorio.nettest.serverid = "127.0.0.1"
         Spoken()
         f.Button2.PerformClick()
         Assert.That(Sql("select usersays from users"), [Is].EqualTo("more lessons"))
         Assert.That(Spoken(), [Is].EqualTo("感谢你对VIKI系列软件的支持" & Environment.NewLine))
         Assert.That(f.Textopin.Visible, [Is].False)
-        Assert.That(lorvorio.nettest.ConnStr, Does.Contain("Data Source=127.0.0.1;"))
+        ' The lessons' connection is left as it was.
+        Assert.That(lorvorio.nettest.ConnStr, [Is].EqualTo(connStr))
     End Sub
 
     <Test>

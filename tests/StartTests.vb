@@ -13,20 +13,23 @@ Public Class StartTests
         Assert.That(TakeMessages(), [Is].Empty)
     End Sub
 
-    ' Before the splash form has connected: a refused server (one that answers a ping).
+    ' Before the splash form has connected: a refused server (one that answers a ping) and one
+    ' that answers no ping.
     <Test, Order(1)>
     Public Sub RefusedServerShowsFailureAndButtonsComeBack()
         Splash.Button1.PerformClick()
         Assert.That(Splash.serverip.Visible, [Is].True)
-        Splash.serverip.Items.Add("127.0.0.2")
-        Splash.serverip.SelectedItem = "127.0.0.2"
-        Assert.That(lorvorio.nettest.ConnStr, Does.Contain("Data Source=127.0.0.2;"))
-        Splash.Button2.PerformClick()
-        Pump()
-        Assert.That(Splash.Version.Text, [Is].EqualTo("服务器连接失败"))
-        Assert.That(Splash.Button2.Enabled And Splash.Button1.Enabled And Splash.serverip.Enabled, [Is].True)
-        Assert.That(TakeMessages(), [Is].Not.Empty)
-        Splash.serverip.Items.Remove("127.0.0.2")
+        For Each server As String In {"127.0.0.2", "nohost.invalid"}
+            Splash.serverip.Items.Add(server)
+            Splash.serverip.SelectedItem = server
+            Assert.That(lorvorio.nettest.ConnStr, Does.Contain("Data Source=" & server & ";"))
+            Splash.Button2.PerformClick()
+            Pump()
+            Assert.That(Splash.Version.Text, [Is].EqualTo("服务器连接失败"))
+            Assert.That(Splash.Button2.Enabled And Splash.Button1.Enabled And Splash.serverip.Enabled, [Is].True)
+            Assert.That(TakeMessages(), [Is].Not.Empty)
+            Splash.serverip.Items.Remove(server)
+        Next
         Splash.serverip.SelectedIndex = 0
     End Sub
 

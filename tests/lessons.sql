@@ -16,10 +16,11 @@ INSERT INTO conversations (id, gride, title, human, chinesehuman, viki, chinesev
 INSERT INTO teachspeechs (id, title, english, gramer, adtext, url, audio, times) VALUES
  (1, 'Speech 1', 'good morning', '早上好', 'ad s1', 'about:blank', 'morning.mp3', 0),
  (2, 'Speech 1', 'good night', '晚安', 'ad s2', 'about:blank', 'night.mp3', 7);
+-- Row 2 of readings and of usertable has been deleted.
 INSERT INTO readings (id, title, content, times) VALUES
  (1, 'My Day', 'I get up at seven.', 0),
- (2, 'The Sea', 'The sea is blue.', 4);
+ (3, 'The Sea', 'The sea is blue.', 4);
 -- Users tom and ann, password secret (stored as its MD5).
 INSERT INTO usertable (id, cardID, cardpass, gread, logntimes, experience, qqno) VALUES
  (1, 'tom', '5ebe2294ecd0e0f08eab7690d2a6ee69', 1, 1, 10, '1'),
- (2, 'ann', '5ebe2294ecd0e0f08eab7690d2a6ee69', 1, 1, 2000, '2');
+ (3, 'ann', '5ebe2294ecd0e0f08eab7690d2a6ee69', 1, 1, 2000, '2');
