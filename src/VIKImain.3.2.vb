@@ -219,22 +219,24 @@ Partial Public Class VIKImain
 
             Dim myrder As OleDbDataReader = mycmd.ExecuteReader
 
-            If myrder.Read AndAlso CardID = myrder("cardID") AndAlso Cardpass = myrder("cardpass") Then
-                userinfor.mcardID = myrder("cardID")
-                userinfor.mexperience = myrder("experience")
-                userinfor.logntimes = myrder("logntimes")
-                Me.Labuserexp.Text = userinfor.mcardID
-                Me.Labexpre.Text = userinfor.mexperience
-                myrder.Close()
+            If myrder.Read Then
+                If CardID = myrder("cardID") And Cardpass = myrder("cardpass") Then
+                    userinfor.mcardID = myrder("cardID")
+                    userinfor.mexperience = myrder("experience")
+                    userinfor.logntimes = myrder("logntimes")
+                    Me.Labuserexp.Text = userinfor.mcardID
+                    Me.Labexpre.Text = userinfor.mexperience
+                    myrder.Close()
 
 
-                Dim mycmd1 As New OleDbCommand("update usertable set logntimes=" & (userinfor.logntimes + 1) & _
-                                               "where cardID=?", MyConn)
-                mycmd1.Parameters.AddWithValue("cardID", userinfor.mcardID)
-                mycmd1.ExecuteNonQuery()
-                MyConn.Close()
-                Me.Panel1.Visible = False
+                    Dim mycmd1 As New OleDbCommand("update usertable set logntimes=" & (userinfor.logntimes + 1) & _
+                                                   "where cardID=?", MyConn)
+                    mycmd1.Parameters.AddWithValue("cardID", userinfor.mcardID)
+                    mycmd1.ExecuteNonQuery()
+                    MyConn.Close()
+                    Me.Panel1.Visible = False
 
+                End If
             Else
 
                 myrder.Close()

@@ -212,20 +212,22 @@ Partial Public Class VIKImain
             MyConn.Open()
             sqlcm = New OleDb.OleDbCommand("select  * from usertable where cardID='" & Sycard & "'", MyConn)
             Mreader = sqlcm.ExecuteReader
-            If Mreader.Read AndAlso Sycard = Mreader("cardID") AndAlso Sycardpass = Mreader("cardpass") Then
+            If Mreader.Read Then
+                If Sycard = Mreader("cardID") And Sycardpass = Mreader("cardpass") Then
 
-                userinfor.mcardID = Mreader("cardID")
-                userinfor.mexperience = Mreader("experience")
-                userinfor.logntimes = Mreader("logntimes")
-                Labuserexp.Text = userinfor.mcardID
-                Labexpre.Text = userinfor.mexperience
+                    userinfor.mcardID = Mreader("cardID")
+                    userinfor.mexperience = Mreader("experience")
+                    userinfor.logntimes = Mreader("logntimes")
+                    Labuserexp.Text = userinfor.mcardID
+                    Labexpre.Text = userinfor.mexperience
 
-                Mreader.Close()
-                Dim sqlcmtesxp As New OleDb.OleDbCommand("update usertable set logntimes=" & (userinfor.logntimes + 1) & "where cardID='" & userinfor.mcardID & "'", MyConn)
-                sqlcmtesxp.ExecuteNonQuery()
-                MyConn.Close()
-                Panel1.Visible = False
+                    Mreader.Close()
+                    Dim sqlcmtesxp As New OleDb.OleDbCommand("update usertable set logntimes=" & (userinfor.logntimes + 1) & "where cardID='" & userinfor.mcardID & "'", MyConn)
+                    sqlcmtesxp.ExecuteNonQuery()
+                    MyConn.Close()
+                    Panel1.Visible = False
 
+                End If
             Else
                 Mreader.Close()
                 MyConn.Close()

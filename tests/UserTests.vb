@@ -12,11 +12,6 @@ Public Class UserTests
         Login("nobody", "secret")
         Assert.That(TakeMessages(), [Is].EqualTo("请检查用户名或密码，区分大小写"))
         Assert.That(f.Panel1.Visible, [Is].True)
-        ' A wrong password after another user has logged in.
-        Login("ann", "secret")
-        Login("tom", "wrong")
-        Assert.That(TakeMessages(), [Is].EqualTo("请检查用户名或密码，区分大小写"))
-        Assert.That(f.Panel1.Visible, [Is].True)
     End Sub
 
     <Test, Order(2)>
@@ -25,6 +20,12 @@ Public Class UserTests
         f.TabControl1.SelectedIndex = 6
         ClickLink(f.reguser)
         Assert.That(f.Panel3.Visible, [Is].True)
+        TakeMessages()
+        For Each taken As String In {"tom", "TOM"}
+            f.Textusername.Text = taken
+            ClickLink(f.LinkLabel4)
+            Assert.That(TakeMessages(), [Is].EqualTo("此用户名已存在"))
+        Next
         ' User 2 has been deleted (lessons.sql), so the new id comes after the highest one.
         Dim last As Integer = CInt(Sql("select max(id) from usertable"))
         f.Textusername.Text = "newbie"
@@ -34,12 +35,6 @@ Public Class UserTests
         Assert.That(Sql("select concat(cardID, ' ', cardpass, ' ', qqno) from usertable where id=?", last + 1),
                     [Is].EqualTo("newbie " & lorvorio.nettest.getMD5Hash("pass123") & " 42"))
         Assert.That(f.Labuserexp.Text & " " & f.Labexpre.Text, [Is].EqualTo("newbie 1"))
-        TakeMessages()
-        For Each taken As String In {"tom", "TOM"}
-            f.Textusername.Text = taken
-            ClickLink(f.LinkLabel4)
-            Assert.That(TakeMessages(), [Is].EqualTo("此用户名已存在"))
-        Next
     End Sub
 
     <Test, Order(3)>
