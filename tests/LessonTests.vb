@@ -1,7 +1,6 @@
 Imports lorvorio.Tests.Harness
 
-' Word memory, course sentences, listening and speaking, conversation and speech scoring
-' (jobs 6, 7, 10, 11 and 12).
+' Word memory, course sentences, listening and speaking, conversation and speech scoring.
 <TestFixture, Order(3)>
 Public Class LessonTests
     <Test>

@@ -1,6 +1,6 @@
 Imports lorvorio.Tests.Harness
 
-' Short readings and movie English (jobs 8 and 9).
+' Short readings and movie English.
 <TestFixture, Order(4)>
 Public Class ReadingAndMovieTests
     <Test>

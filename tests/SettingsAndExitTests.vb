@@ -1,6 +1,6 @@
 Imports lorvorio.Tests.Harness
 
-' Settings, the exit tab and the public calls (jobs 13, 15 and 16).
+' Settings, the exit tab and the public calls.
 <TestFixture, Order(5)>
 Public Class SettingsAndExitTests
     <Test>

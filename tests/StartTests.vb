@@ -1,6 +1,6 @@
 Imports lorvorio.Tests.Harness
 
-' Start, connect and the main form's Load (jobs 1, 2 and 5).
+' Start, connect and the main form's Load.
 <TestFixture, Order(1)>
 Public Class StartTests
     <Test, Order(2)>

@@ -1,7 +1,7 @@
 Imports lorvorio.Tests.Harness
 
-' The splash form's update check and the ways out of the program (jobs 3, 4 and 15), last, since
-' each way out closes every form.
+' The splash form's update check and the ways out of the program, last, since each way out closes
+' every form.
 <TestFixture, Order(9)>
 Public Class UpdateAndExitTests
     ' A new splash form checks for an update, with update.txt (first line given) served on loopback

@@ -1,6 +1,6 @@
 Imports lorvorio.Tests.Harness
 
-' Register and log in (job 14), before any other test logs in.
+' Register and log in, before any other test logs in.
 <TestFixture, Order(2)>
 Public Class UserTests
     <Test, Order(1)>
