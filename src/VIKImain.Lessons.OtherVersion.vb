@@ -196,22 +196,20 @@ Partial Public Class VIKImain
             End Try
         End If
     End Sub
-    Public Function results(ByVal str_Renamed As String, ByVal str2 As String) As String    '判断错误的单词
-        Dim s_Renamed() As String
+    Public Function results(ByVal shown As String, ByVal heard As String) As String    '判断错误的单词
+        Dim words() As String
         ' A Short index limits the input to 32767 words.
-        Dim str_id_Renamed As Short
+        Dim i As Short
         Dim str As String = ""
-        Dim categ As String
-        s_Renamed = Split(str_Renamed, " ")
-        For str_id_Renamed = 0 To UBound(s_Renamed)
-            If InStr(str2, Replace(s_Renamed(str_id_Renamed), " ", "")) Then
-                categ = s_Renamed(str_id_Renamed)
-                str = str & " " & categ
+        words = Split(shown, " ")
+        For i = 0 To UBound(words)
+            If InStr(heard, Replace(words(i), " ", "")) Then
+                str = str & " " & words(i)
             Else
-                str = str & " 【" & s_Renamed(str_id_Renamed) & "】"
+                str = str & " 【" & words(i) & "】"
             End If
         Next
-        Erase s_Renamed
+        Erase words
         Return str
     End Function
 

@@ -202,27 +202,22 @@ Partial Public Class VIKImain
     End Sub
 
     'function
-    Function results(ByVal str_Renamed As String, ByVal str2 As String) As String
-        Dim s, retv As String
-        Dim sourc As String
-        Dim zf As Short
-        sourc = str_Renamed
-        s = str2
-        Dim str1() As String
-        str1 = Split(sourc, " ")
-        For zf = 0 To UBound(str1) ' 取得事先定义的下标数。
+    Function results(ByVal shown As String, ByVal heard As String) As String
+        Dim i As Short
+        Dim words() As String
+        words = Split(shown, " ")
+        For i = 0 To UBound(words) ' 取得事先定义的下标数。
             ' InStr is a substring test, so "a" counts as found inside "cat"; an empty word from
-            ' two adjacent spaces is kept whenever str2 is not empty.
-            If InStr(s, Replace(str1(zf), " ", "")) Then
-                retv = str1(zf)
+            ' two adjacent spaces is kept whenever heard is not empty.
+            If InStr(heard, Replace(words(i), " ", "")) Then
                 ' The function's own name accumulates the result, so it always starts with a
                 ' space.
-                results = results & " " & retv
+                results = results & " " & words(i)
             Else
-                results = results & " " & "【" & str1(zf) & "】"
+                results = results & " " & "【" & words(i) & "】"
             End If
-        Next zf
-        Erase str1
+        Next i
+        Erase words
     End Function
 
     '--------------------------副Sub ---------------------------------

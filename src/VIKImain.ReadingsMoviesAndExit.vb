@@ -465,8 +465,7 @@ Partial Public Class VIKImain
                 buf = Split(SRTtitle(n), "^")
                 start = buf(0)
                 endtime = buf(1)
-                Dim ans As String = buf(2).ToString
-                answers.Text = ans
+                answers.Text = buf(2)
                 play(start, endtime)
             Else
                 Voice.Speak("已经学完了，重新选一部吧", SpeechVoiceSpeakFlags.SVSFlagsAsync)
@@ -488,8 +487,7 @@ Partial Public Class VIKImain
                 buf = Split(SRTtitle(n), "^")
                 start = buf(0)
                 endtime = buf(1)
-                Dim ans As String = buf(2)
-                answers.Text = ans
+                answers.Text = buf(2)
                 play(start, endtime)
             End If
 
@@ -525,21 +523,14 @@ Partial Public Class VIKImain
     End Sub
     ' 将字符串按系统默认编码转成%XX形式
     Public Function GBKEncode(ByVal sInput As String) As String
-        Dim codelen As Integer
-        Dim code As String
-        Dim hexcode As String
         Dim i As Integer
 
         GBKEncode = ""
-        i = 0
-        code = sInput
         ' Encoding.Default is the system ANSI code page, so the output is GBK only on a
         ' Chinese-locale system. "A" gives "%41", and an empty string gives "".
-        Dim iByte As Byte() = System.Text.Encoding.Default.GetBytes(code)
-        codelen = iByte.Length - 1
-        For i = i To codelen
-            hexcode = iByte(i).ToString("X2")
-            GBKEncode = GBKEncode + "%" + hexcode
+        Dim bytes As Byte() = System.Text.Encoding.Default.GetBytes(sInput)
+        For i = 0 To bytes.Length - 1
+            GBKEncode = GBKEncode + "%" + bytes(i).ToString("X2")
         Next
         Return GBKEncode
     End Function

@@ -74,7 +74,6 @@ Partial Public Class VIKImain
 
             Voice = New SpeechLib.SpVoice
 
-            Dim i, voicecount As Integer
             Dim tken As SpeechLib.ISpeechObjectToken
 
             For Each tken In Voice.GetVoices
@@ -392,7 +391,6 @@ Partial Public Class VIKImain
         'VI training
         Try
 
-            Dim sui, sus As String
             ' This opens the engine's own training wizard, owned by this form.
             RC.Recognizer.DisplayUI(Me.Handle.ToInt32, "开始语音特征数据训练", "UserTraining", "")
         Catch ex As Exception
