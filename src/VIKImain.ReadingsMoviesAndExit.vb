@@ -88,30 +88,30 @@ Partial Public Class VIKImain
                     MsgBox("文章长度不能超过500字,文章添加不成功,请检查")
                 End If
             Else
-                Dim ConnMovie As OleDbConnection
-                ConnMovie = New OleDbConnection(ConnStr)
+                Dim ConnReadings As OleDbConnection
+                ConnReadings = New OleDbConnection(ConnStr)
                 Try
                     Dim st, sc As String
                     Dim I As Integer
                     st = Trim(Texttitle.Text)
                     sc = Trim(Richtrain.Text)
                     I = 0
-                    Dim CmTest As OleDbCommand = New OleDbCommand("select coalesce(max(id), 0) from readings", ConnMovie)
-                    ConnMovie.Open()
+                    Dim CmMaxId As OleDbCommand = New OleDbCommand("select coalesce(max(id), 0) from readings", ConnReadings)
+                    ConnReadings.Open()
 
                     ' The new id is the highest id plus one, so with ids up to 13 the article gets
                     ' id 14, even after a deleted row.
-                    I = Int(CmTest.ExecuteScalar()) + 1
-                    Dim cmdMovie As OleDbCommand = New OleDbCommand("insert into readings(id,title,content,times) values(?,?,?,1)", ConnMovie)
-                    cmdMovie.Parameters.AddWithValue("?", I)
-                    cmdMovie.Parameters.AddWithValue("?", st)
-                    cmdMovie.Parameters.AddWithValue("?", sc)
-                    cmdMovie.ExecuteNonQuery()
-                    ConnMovie.Close()
+                    I = Int(CmMaxId.ExecuteScalar()) + 1
+                    Dim cmdInsert As OleDbCommand = New OleDbCommand("insert into readings(id,title,content,times) values(?,?,?,1)", ConnReadings)
+                    cmdInsert.Parameters.AddWithValue("?", I)
+                    cmdInsert.Parameters.AddWithValue("?", st)
+                    cmdInsert.Parameters.AddWithValue("?", sc)
+                    cmdInsert.ExecuteNonQuery()
+                    ConnReadings.Close()
                     MsgBox("文章添加成功,下次启动时可用")
 
                 Catch excpt As Exception
-                    ConnMovie.Close()
+                    ConnReadings.Close()
                     MsgBox(excpt.Message)
 
                 End Try
@@ -172,7 +172,7 @@ Partial Public Class VIKImain
                 Listgrous.Items.Clear()
                 L2.Text = ""
                 Label1.Text = ""
-                AddSubDirectory()
+                ListMovies()
                 wmp.fullScreen = False
 
 
@@ -262,12 +262,12 @@ Partial Public Class VIKImain
 
 
 
-    Private Sub ListView3_SelectedIndexChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Listbox3.SelectedIndexChanged
+    Private Sub Listbox3_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Listbox3.SelectedIndexChanged
         Try
             AdBrowser3.Visible = False
-            Dim reder As OleDbDataReader
-            Dim readCMD, updatCMD As OleDbCommand
-            Dim n As Integer = 0
+            Dim reader As OleDbDataReader
+            Dim readCMD, updateCMD As OleDbCommand
+            Dim count As Integer = 0
             Richtrain.Text = ""
             Texttitle.Visible = True
             Richtrain.Visible = True
@@ -284,20 +284,20 @@ Partial Public Class VIKImain
                 readCMD = New OleDbCommand("select content,times from readings where title=?", MyConn)
                 readCMD.Parameters.AddWithValue("?", v)
                 MyConn.Open()
-                reder = readCMD.ExecuteReader()
+                reader = readCMD.ExecuteReader()
                 ' When no row matches, Read returns False and reading "content" throws, which the
                 ' handler below reports.
-                reder.Read()
-                Richtrain.Text = reder("content")
-                n = reder("times")
+                reader.Read()
+                Richtrain.Text = reader("content")
+                count = reader("times")
                 ' The reader must be closed before the update, because the connection cannot run
                 ' another command while a reader is open.
-                reder.Close()
-                updatCMD = New OleDbCommand("update readings set times=? where title=?", MyConn)
+                reader.Close()
+                updateCMD = New OleDbCommand("update readings set times=? where title=?", MyConn)
                 ' times counts how often the article has been opened.
-                updatCMD.Parameters.AddWithValue("?", n + 1)
-                updatCMD.Parameters.AddWithValue("?", v)
-                updatCMD.ExecuteNonQuery()
+                updateCMD.Parameters.AddWithValue("?", count + 1)
+                updateCMD.Parameters.AddWithValue("?", v)
+                updateCMD.ExecuteNonQuery()
                 MyConn.Close()
             End If
 
@@ -378,18 +378,18 @@ Partial Public Class VIKImain
         Me.Show()
     End Sub
 
-    Private Sub AddSubDirectory()
+    Private Sub ListMovies()
         Dim dirInfo As New DirectoryInfo(path)
-        Dim subDir As FileInfo()
+        Dim movies As FileInfo()
 
         Dim i As Integer = 0
 
         ' Only .rmvb files are listed. With no matches, UBound is -1 and the loop does not run.
-        subDir = dirInfo.GetFiles("*.rmvb")
+        movies = dirInfo.GetFiles("*.rmvb")
 
         Listmove.Items.Clear()
-        For i = 0 To UBound(subDir)
-            Listmove.Items.Add(subDir(i).Name)
+        For i = 0 To UBound(movies)
+            Listmove.Items.Add(movies(i).Name)
         Next
 
     End Sub
