@@ -93,13 +93,13 @@ Public NotInheritable Class SplashScreen1
         Try
             If e.Error IsNot Nothing Then Throw e.Error
             Dim aline As String
-            Using sw As New System.IO.StreamReader("update.txt")
+            Using sr As New System.IO.StreamReader("update.txt")
                 Do
-                    aline = sw.ReadLine()
+                    aline = sr.ReadLine()
                     If aline Is Nothing Then Exit Do
                     ListUpdate.Items.Add(aline)
                 Loop Until aline Is Nothing
-                sw.Close()
+                sr.Close()
             End Using
             If CDbl(ListUpdate.Items(0)) > theversion Then
                 Linknew.Text = "正准备升级到最新系统" & ListUpdate.Items(0).ToString

@@ -15,13 +15,13 @@ Partial Public Class VIKImain
         If ListBox5.Items.Count > 0 Then
         Else
             Try
-                Dim sqlcmtitle001 As New OleDb.OleDbCommand("select title from teachspeechs group by title order by title", MyConn)
+                Dim sqlcmtitle As New OleDb.OleDbCommand("select title from teachspeechs group by title order by title", MyConn)
                 MyConn.Open()
-                Dim Reader001 As OleDbDataReader = sqlcmtitle001.ExecuteReader
-                While Reader001.Read
-                    ListBox5.Items.Add(Reader001("title"))
+                Dim Reader As OleDbDataReader = sqlcmtitle.ExecuteReader
+                While Reader.Read
+                    ListBox5.Items.Add(Reader("title"))
                 End While
-                Reader001.Close()
+                Reader.Close()
                 MyConn.Close()
             Catch ex As Exception
                 MyConn.Close()
@@ -47,11 +47,11 @@ Partial Public Class VIKImain
             MyConn.Open()
 
 
-            Dim Reader6 As OleDbDataReader = sqlcmtitle.ExecuteReader
-            While Reader6.Read
-                Listbox3.Items.Add(Reader6("title"))
+            Dim Reader As OleDbDataReader = sqlcmtitle.ExecuteReader
+            While Reader.Read
+                Listbox3.Items.Add(Reader("title"))
             End While
-            Reader6.Close()
+            Reader.Close()
             MyConn.Close()
             Threading.Thread.Sleep(1000)
         Catch ex As Exception
@@ -61,25 +61,25 @@ Partial Public Class VIKImain
     End Sub
 
     Private Sub ListBox5_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ListBox5.MouseClick
-        Dim sqlstrselect001, Rtitle As String
-        Dim beginselect001 As Integer
+        Dim sqlstrselect, Rtitle As String
+        Dim i As Integer
         Try
             Me.AdBrowser5.Visible = True
             GroupBox18.Text = ListBox5.SelectedItem
             Rtitle = Trim(ListBox5.SelectedItem)
-            sqlstrselect001 = "select  * from teachspeechs where title=? order by id"
-            beginselect001 = 0
+            sqlstrselect = "select  * from teachspeechs where title=? order by id"
+            i = 0
             Me.MyDataSet.Clear()
             Listgrous.Items.Clear()
-            Me.MyDataAdapter = New OleDb.OleDbDataAdapter(sqlstrselect001, MyConn)
+            Me.MyDataAdapter = New OleDb.OleDbDataAdapter(sqlstrselect, MyConn)
             Me.MyDataAdapter.SelectCommand.Parameters.AddWithValue("@title", Rtitle)
             Me.MyDataAdapter.Fill(Me.MyDataSet, "teachspeechs")
 
             recordcount = MyDataSet.Tables("teachspeechs").Rows.Count
             recordno = 0
 
-            For beginselect001 = 0 To Me.MyDataSet.Tables("teachspeechs").Rows.Count - 1
-                Listgrous.Items.Add(MyDataSet.Tables("teachspeechs").Rows(beginselect001).Item("english"))
+            For i = 0 To Me.MyDataSet.Tables("teachspeechs").Rows.Count - 1
+                Listgrous.Items.Add(MyDataSet.Tables("teachspeechs").Rows(i).Item("english"))
             Next
 
             Me.Button22.Enabled = True
@@ -126,9 +126,9 @@ Partial Public Class VIKImain
     End Sub
     Private Sub Link4_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles Link4.LinkClicked
         Try
-            Dim sqlcmtxt01 As New OleDb.OleDbCommand("update teachspeechs set times=" & times + 1 & "where ID=" & IDD & "", MyConn)
+            Dim sqlcmtxt As New OleDb.OleDbCommand("update teachspeechs set times=" & times + 1 & "where ID=" & IDD & "", MyConn)
             MyConn.Open()
-            sqlcmtxt01.ExecuteNonQuery()
+            sqlcmtxt.ExecuteNonQuery()
             times = times + 1
             MyConn.Close()
             System.Diagnostics.Process.Start(e.Link.LinkData.ToString)
@@ -143,23 +143,23 @@ Partial Public Class VIKImain
         Dim Sycard As String
         Sycard = Replace(Trim(Textusername.Text), "'", "''")
         Dim sqlcmvip As New OleDb.OleDbCommand("select cardID from usertable where cardID='" & Sycard & "'", MyConn)
-        Dim Reader4 As OleDbDataReader
+        Dim Reader As OleDbDataReader
         Try
             MyConn.Open()
-            Reader4 = sqlcmvip.ExecuteReader
-            If Reader4.Read Then
-                If Sycard = Reader4("cardID") Then
+            Reader = sqlcmvip.ExecuteReader
+            If Reader.Read Then
+                If Sycard = Reader("cardID") Then
                     MsgBox("此用户名已存在")
-                    Reader4.Close()
+                    Reader.Close()
                     MyConn.Close()
                     Exit Sub
                 Else
                     MsgBox("此用户名已存在")
-                    Reader4.Close()
+                    Reader.Close()
                     MyConn.Close()
                 End If
             Else
-                Reader4.Close()
+                Reader.Close()
                 MyConn.Close()
 
                 Call adduser()
@@ -173,16 +173,16 @@ Partial Public Class VIKImain
 
     Private Sub adduser()
         Dim Syuserid As Integer
-        Dim Sycard, Sycardpass, Sya As String
+        Dim Sycard, Sycardpass, Syqq As String
         Sycard = Replace(Trim(Textusername.Text), "'", "''")
         Sycardpass = nettest.getMD5Hash(Replace(Trim(Textpassword.Text), "'", "''"))
-        Sya = Replace(Trim(Textqq.Text), "'", "''")
+        Syqq = Replace(Trim(Textqq.Text), "'", "''")
         Syuserid = 0
         Try
             MyConn.Open()
             Dim sqlcmusercount As New OleDb.OleDbCommand("select coalesce(max(id), 0) from usertable", MyConn)
             Syuserid = Int(sqlcmusercount.ExecuteScalar) + 1
-            Dim sqlcmuser As New OleDb.OleDbCommand("insert into usertable(id,cardID,cardpass,gread,logntimes,experience,qqno) values(" & Syuserid & ",'" & Sycard & "','" & Sycardpass & "',1,1,1, '" & Sya & "')", MyConn)
+            Dim sqlcmuser As New OleDb.OleDbCommand("insert into usertable(id,cardID,cardpass,gread,logntimes,experience,qqno) values(" & Syuserid & ",'" & Sycard & "','" & Sycardpass & "',1,1,1, '" & Syqq & "')", MyConn)
             sqlcmuser.ExecuteNonQuery()
             MyConn.Close()
             userinfor.mcardID = Sycard

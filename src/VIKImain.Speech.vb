@@ -74,10 +74,10 @@ Partial Public Class VIKImain
 
             Voice = New SpeechLib.SpVoice
 
-            Dim tken As SpeechLib.ISpeechObjectToken
+            Dim token As SpeechLib.ISpeechObjectToken
 
-            For Each tken In Voice.GetVoices
-                VoiceCB.Items.Add(tken.GetDescription)
+            For Each token In Voice.GetVoices
+                VoiceCB.Items.Add(token.GetDescription)
 
             Next
             ' Selecting index 0 applies the first voice through VoiceCB_SelectedIndexChanged.
