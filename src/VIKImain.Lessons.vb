@@ -227,10 +227,6 @@ Partial Public Class VIKImain
     End Sub
 #End Region
 
-#Region "PraeTask"
-
-#End Region
-
     Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox1.CheckedChanged
         ' Re-enabling Button3 lets both labels be shown again after a toggle.
         Button3.Enabled = True
@@ -473,7 +469,7 @@ Partial Public Class VIKImain
             IDD = CInt(MywordDataset.Tables("enwords").Rows(recordno).Item("id"))
             times = CInt(MywordDataset.Tables("enwords").Rows(recordno).Item("times"))
             ' The caption shows the row index reached by this step.
-            Buwordnext.Text = "下一个(" & CStr(recordno) & ")"
+            Buwordnext.Text = "下一个(" & recordno & ")"
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
@@ -493,7 +489,7 @@ Partial Public Class VIKImain
             IDD = CInt(MywordDataset.Tables("enwords").Rows(recordno).Item("id"))
             times = CInt(MywordDataset.Tables("enwords").Rows(recordno).Item("times"))
             ' The caption shows the row index reached by this step.
-            Buwordpre.Text = "前一个(" & CStr(recordno) & ")"
+            Buwordpre.Text = "前一个(" & recordno & ")"
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
